@@ -92,7 +92,6 @@ Public Class Site
     Private Function Answer(ByVal i_oRequest As HttpListenerRequest) As String
         Dim _oQuery = i_oRequest.QueryString
         Dim _oLink As Link = m_aoLinks.Find(Function(l) l.ID = Val(If(_oQuery("wlink"), _oQuery("linkid"))))
-        Dim _sForm As String
 
         Select Case i_oRequest.Url.AbsolutePath
             Case "/en/misc/ajax_openlistlinks3_w_all.php"
@@ -105,7 +104,7 @@ Public Class Site
                 Place(_oLink, _iAdID)
                 Return "1"
             Case "/interface_scripts/ajax_remover_cron.php"
-                _sForm = New IO.StreamReader(i_oRequest.InputStream).ReadToEnd()
+                Dim _sForm = New IO.StreamReader(i_oRequest.InputStream).ReadToEnd()
                 Dim _iNumber = Val(_sForm.Split("&"c).Where(Function(f) f.StartsWith("arr=")).Select(Function(f) f.Substring(4)).FirstOrDefault())
                 Dim _oPlacement = m_aoLinks.SelectMany(Function(l) l.Ads).FirstOrDefault(Function(p) p.Number = _iNumber)
                 If _oPlacement Is Nothing Then Return "0"
