@@ -76,9 +76,8 @@ Public Class xfrmMain
                 xlbxAdIDs.Items.Add(_iAdLink)
                 xtxtValidAdLinks.Text = xlbxAdIDs.Items.Count
             Next
-        Else
-            ' Needs a selected row in xlvLinkIDs; SelectedItems(0) throws when nothing is
-            ' selected.
+        ElseIf xlvLinkIDs.SelectedItems.Count > 0 Then
+            ' Needs a selected row in xlvLinkIDs; with none selected, nothing is read.
             _sLinkID = xlvLinkIDs.SelectedItems(0).Text
             ReDim _sSourceDelimiter(0)
             ' The listing holds one such assignment per offered ad. After splitting, pieces 1 to n
@@ -175,6 +174,8 @@ Public Class xfrmMain
             _LvLIst.EnsureVisible()
             _iMaxLinks = Val(xtxtMaxLinksToAdd.Text) - Val(_LvLIst.SubItems(1).Text)
             For _iLink = 1 To _iMaxLinks
+                ' An empty list has no ID to send: stop as when it runs empty below.
+                If xlbxAdIDs.Items.Count = 0 Then m_bCancel = True
                 Do
                     If m_bCancel Then
                         Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -376,15 +377,19 @@ Public Class xfrmMain
         _oWReq = WebRequest.Create(i_sURL)
         _oWReq.Timeout = 36000000
         _oWRsp = _oWReq.GetResponse()
-        _oStream = _oWRsp.GetResponseStream()
+        Try
+            _oStream = _oWRsp.GetResponseStream()
 
-        ' Get the output from the response stream.
-        _oSR = New StreamReader(_oStream)
-        _sPageContents = _oSR.ReadToEnd()
+            ' Get the output from the response stream.
+            _oSR = New StreamReader(_oStream)
+            _sPageContents = _oSR.ReadToEnd()
 
-        ' Cleanup.
-        _oSR.Close()
-        _oWRsp.Close()
+            ' Cleanup.
+            _oSR.Close()
+        Finally
+            ' Also when reading fails, so the connection is not left open.
+            _oWRsp.Close()
+        End Try
 
         ' Return the output.
         Return _sPageContents

@@ -94,8 +94,12 @@ Public Class SiteTests
     <Fact>
     Public Sub GetAdIdsReadsTheListingOfTheSelectedRow()
         m_oForm.xbtGetLinkIDs.PerformClick()
-        m_oForm.xlvLinkIDs.Items(0).Selected = True
         m_oForm.xtxtAdIdStart.Text = ""
+        ' With no row selected there is no listing to read.
+        m_oForm.xbtGetAdIds.PerformClick()
+        Assert.Empty(m_oForm.xlbxAdIDs.Items)
+        Assert.Equal(Cursors.Default, m_oForm.Cursor)
+        m_oForm.xlvLinkIDs.Items(0).Selected = True
         m_oForm.xbtGetAdIds.PerformClick()
         ' Link 1002 carries the first five ads of the pool.
         Assert.Equal(MemberSite.Site.Pool.Skip(5).Select(Function(a) a.ToString()), m_oForm.xlbxAdIDs.Items.Cast(Of String))
@@ -124,6 +128,9 @@ Public Class SiteTests
         Assert.Equal({"1002 6 2 0 http://site1002.example/page.html",
                       "1003 0 3 0 http://site1003.example/page.html",
                       "1004 2 4 1 http://site1004.example/page.html"}, LinkList())
+        ' Pressed again with the list empty, it adds nothing.
+        m_oForm.xbtAddLinks.PerformClick()
+        Assert.Equal("0", m_oForm.xtxtLinksAdded.Text)
     End Sub
 
     <Fact>
