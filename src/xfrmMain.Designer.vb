@@ -80,7 +80,7 @@ Partial Class xfrmMain
         Me.xtxtDoReturn = New System.Windows.Forms.Button
         Me.xbtDoImpot = New System.Windows.Forms.Button
         Me.xtxtImportExport = New System.Windows.Forms.TextBox
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.xbtExportNon0PrLinks = New System.Windows.Forms.Button
         Me.xgrExportNon0PrLinks = New System.Windows.Forms.GroupBox
         Me.xbtReturn = New System.Windows.Forms.Button
         Me.xtxtNon0PrLinks = New System.Windows.Forms.TextBox
@@ -109,7 +109,7 @@ Partial Class xfrmMain
         '
         'xgrGetLinks
         '
-        Me.xgrGetLinks.Controls.Add(Me.Button1)
+        Me.xgrGetLinks.Controls.Add(Me.xbtExportNon0PrLinks)
         Me.xgrGetLinks.Controls.Add(Me.xlvLinkIDs)
         Me.xgrGetLinks.Controls.Add(Me.xbtGetLinkIDs)
         Me.xgrGetLinks.Location = New System.Drawing.Point(28, 365)
@@ -604,14 +604,14 @@ Partial Class xfrmMain
         Me.xtxtImportExport.Size = New System.Drawing.Size(356, 121)
         Me.xtxtImportExport.TabIndex = 0
         '
-        'Button1
+        'xbtExportNon0PrLinks
         '
-        Me.Button1.Location = New System.Drawing.Point(189, 154)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(130, 23)
-        Me.Button1.TabIndex = 2
-        Me.Button1.Text = "Export Non 0 PR links"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.xbtExportNon0PrLinks.Location = New System.Drawing.Point(189, 154)
+        Me.xbtExportNon0PrLinks.Name = "xbtExportNon0PrLinks"
+        Me.xbtExportNon0PrLinks.Size = New System.Drawing.Size(130, 23)
+        Me.xbtExportNon0PrLinks.TabIndex = 2
+        Me.xbtExportNon0PrLinks.Text = "Export Non 0 PR links"
+        Me.xbtExportNon0PrLinks.UseVisualStyleBackColor = True
         '
         'xgrExportNon0PrLinks
         '
@@ -757,7 +757,7 @@ Partial Class xfrmMain
     Friend WithEvents xbtImport As System.Windows.Forms.Button
     Friend WithEvents xlblCounter As System.Windows.Forms.Label
     Friend WithEvents chURL As System.Windows.Forms.ColumnHeader
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents xbtExportNon0PrLinks As System.Windows.Forms.Button
     Friend WithEvents xgrExportNon0PrLinks As System.Windows.Forms.GroupBox
     Friend WithEvents xbtReturn As System.Windows.Forms.Button
     Friend WithEvents xtxtNon0PrLinks As System.Windows.Forms.TextBox

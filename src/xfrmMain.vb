@@ -541,7 +541,7 @@ Public Class xfrmMain
         xgbImportExport.BringToFront()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub xbtExportNon0PrLinks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xbtExportNon0PrLinks.Click
         Dim _Stringbuilder As New System.Text.StringBuilder
         Dim _LvLIst As ListViewItem
 

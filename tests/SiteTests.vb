@@ -181,7 +181,7 @@ Public Class SiteTests
     <Fact>
     Public Sub ExportNon0PrLinksWritesTheirUrls()
         m_oForm.xbtGetLinkIDs.PerformClick()
-        m_oForm.Button1.PerformClick()
+        m_oForm.xbtExportNon0PrLinks.PerformClick()
         Assert.Equal("http://site1004.example/page.html" & Environment.NewLine, m_oForm.xtxtNon0PrLinks.Text)
         Assert.Equal(0, m_oForm.Controls.GetChildIndex(m_oForm.xgrExportNon0PrLinks))
         m_oForm.xbtReturn.PerformClick()
