@@ -77,8 +77,8 @@ Partial Class xfrmMain
         Me.xbtExit = New System.Windows.Forms.Button
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.xgbImportExport = New System.Windows.Forms.GroupBox
-        Me.xtxtDoReturn = New System.Windows.Forms.Button
-        Me.xbtDoImpot = New System.Windows.Forms.Button
+        Me.xbtDoReturn = New System.Windows.Forms.Button
+        Me.xbtDoImport = New System.Windows.Forms.Button
         Me.xtxtImportExport = New System.Windows.Forms.TextBox
         Me.xbtExportNon0PrLinks = New System.Windows.Forms.Button
         Me.xgrExportNon0PrLinks = New System.Windows.Forms.GroupBox
@@ -565,8 +565,8 @@ Partial Class xfrmMain
         '
         'xgbImportExport
         '
-        Me.xgbImportExport.Controls.Add(Me.xtxtDoReturn)
-        Me.xgbImportExport.Controls.Add(Me.xbtDoImpot)
+        Me.xgbImportExport.Controls.Add(Me.xbtDoReturn)
+        Me.xgbImportExport.Controls.Add(Me.xbtDoImport)
         Me.xgbImportExport.Controls.Add(Me.xtxtImportExport)
         Me.xgbImportExport.Location = New System.Drawing.Point(435, 365)
         Me.xgbImportExport.Name = "xgbImportExport"
@@ -574,23 +574,23 @@ Partial Class xfrmMain
         Me.xgbImportExport.TabIndex = 39
         Me.xgbImportExport.TabStop = False
         '
-        'xtxtDoReturn
+        'xbtDoReturn
         '
-        Me.xtxtDoReturn.Location = New System.Drawing.Point(197, 154)
-        Me.xtxtDoReturn.Name = "xtxtDoReturn"
-        Me.xtxtDoReturn.Size = New System.Drawing.Size(75, 23)
-        Me.xtxtDoReturn.TabIndex = 2
-        Me.xtxtDoReturn.Text = "Return"
-        Me.xtxtDoReturn.UseVisualStyleBackColor = True
+        Me.xbtDoReturn.Location = New System.Drawing.Point(197, 154)
+        Me.xbtDoReturn.Name = "xbtDoReturn"
+        Me.xbtDoReturn.Size = New System.Drawing.Size(75, 23)
+        Me.xbtDoReturn.TabIndex = 2
+        Me.xbtDoReturn.Text = "Return"
+        Me.xbtDoReturn.UseVisualStyleBackColor = True
         '
-        'xbtDoImpot
+        'xbtDoImport
         '
-        Me.xbtDoImpot.Location = New System.Drawing.Point(101, 154)
-        Me.xbtDoImpot.Name = "xbtDoImpot"
-        Me.xbtDoImpot.Size = New System.Drawing.Size(75, 23)
-        Me.xbtDoImpot.TabIndex = 1
-        Me.xbtDoImpot.Text = "Import"
-        Me.xbtDoImpot.UseVisualStyleBackColor = True
+        Me.xbtDoImport.Location = New System.Drawing.Point(101, 154)
+        Me.xbtDoImport.Name = "xbtDoImport"
+        Me.xbtDoImport.Size = New System.Drawing.Size(75, 23)
+        Me.xbtDoImport.TabIndex = 1
+        Me.xbtDoImport.Text = "Import"
+        Me.xbtDoImport.UseVisualStyleBackColor = True
         '
         'xtxtImportExport
         '
@@ -750,8 +750,8 @@ Partial Class xfrmMain
     Friend WithEvents xbtExit As System.Windows.Forms.Button
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents xgbImportExport As System.Windows.Forms.GroupBox
-    Friend WithEvents xtxtDoReturn As System.Windows.Forms.Button
-    Friend WithEvents xbtDoImpot As System.Windows.Forms.Button
+    Friend WithEvents xbtDoReturn As System.Windows.Forms.Button
+    Friend WithEvents xbtDoImport As System.Windows.Forms.Button
     Friend WithEvents xtxtImportExport As System.Windows.Forms.TextBox
     Friend WithEvents xbtExport As System.Windows.Forms.Button
     Friend WithEvents xbtImport As System.Windows.Forms.Button

@@ -485,7 +485,7 @@ Public Class xfrmMain
         Me.Close()
     End Sub
 
-    Private Sub xbtDoImpot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xbtDoImpot.Click
+    Private Sub xbtDoImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xbtDoImport.Click
         Dim _asLines() As String
         Dim _iCounter As Integer
 
@@ -511,7 +511,7 @@ Public Class xfrmMain
         xtxtValidAdLinks.Text = xlbxAdIDs.Items.Count
     End Sub
 
-    Private Sub xtxtDoReturn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xtxtDoReturn.Click
+    Private Sub xbtDoReturn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xbtDoReturn.Click
         xgbImportExport.SendToBack()
     End Sub
 

@@ -42,7 +42,7 @@ Public Class FormTests
     Public Sub ImportSkipsLinesThatAreNoNumber()
         m_oForm.xbtImport.PerformClick()
         m_oForm.xtxtImportExport.Text = String.Join(Environment.NewLine, "5", "abc", "7")
-        m_oForm.xbtDoImpot.PerformClick()
+        m_oForm.xbtDoImport.PerformClick()
         Assert.Equal({5, 7}, m_oForm.xlbxAdIDs.Items.Cast(Of Integer))
         Assert.Equal("2", m_oForm.xtxtValidAdLinks.Text)
     End Sub

@@ -72,7 +72,7 @@ Public Class SiteTests
 
     Private Sub ImportPool()
         m_oForm.xtxtImportExport.Text = String.Join(Environment.NewLine, MemberSite.Site.Pool)
-        m_oForm.xbtDoImpot.PerformClick()
+        m_oForm.xbtDoImport.PerformClick()
     End Sub
 
     <Fact>
@@ -120,7 +120,7 @@ Public Class SiteTests
     Public Sub AddLinksDropsRefusedIdsAndStopsWhenTheListRunsDry()
         ' 5001 is not in the pool; 5078 is taken once, then refused on the same link.
         m_oForm.xtxtImportExport.Text = "5001" & Environment.NewLine & "5078"
-        m_oForm.xbtDoImpot.PerformClick()
+        m_oForm.xbtDoImport.PerformClick()
         m_oForm.xbtGetLinkIDs.PerformClick()
         m_oForm.xbtAddLinks.PerformClick()
         Assert.Equal("1", m_oForm.xtxtLinksAdded.Text)
