@@ -41,7 +41,7 @@ Public Class xfrmMain
     Private Sub xbtGetAdIds_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xbtGetAdIds.Click
         Dim _iAdLink As Integer
         Dim _iCycle As Integer
-        Dim _sString As String
+        Dim _sAdID As String
         Dim _sLinkID As String
         Dim _sLinkSource As String
         Dim _sSourceDelimiter() As String
@@ -87,9 +87,9 @@ Public Class xfrmMain
             _sLinkSource = LoadHTMLDoc(xtxtGetAdLinksURL.Text & "?linkid=" & _sLinkID)
             _sLinksWithAds = _sLinkSource.Split(_sSourceDelimiter, StringSplitOptions.None)
             For _iCycle = 1 To _sLinksWithAds.Length - 1
-                _sString = _sLinksWithAds(_iCycle).Substring(0, _sLinksWithAds(_iCycle).IndexOf("'"))
-                If Not xlbxAdIDs.Items.Contains(_sString) Then
-                    xlbxAdIDs.Items.Add(_sString)
+                _sAdID = _sLinksWithAds(_iCycle).Substring(0, _sLinksWithAds(_iCycle).IndexOf("'"))
+                If Not xlbxAdIDs.Items.Contains(_sAdID) Then
+                    xlbxAdIDs.Items.Add(_sAdID)
                 End If
                 xtxtValidAdLinks.Text = xlbxAdIDs.Items.Count
                 Application.DoEvents()
@@ -164,15 +164,15 @@ Public Class xfrmMain
         Dim _iMaxLinks As Integer
         Dim _iRandom As Integer
         Dim _sResponse As String
-        Dim _LvLIst As ListViewItem
+        Dim _oListItem As ListViewItem
         Dim _iLink As Integer
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         xlvLinkIDs.Focus()
-        For Each _LvLIst In xlvLinkIDs.Items
-            _LvLIst.Selected = True
-            _LvLIst.EnsureVisible()
-            _iMaxLinks = Val(xtxtMaxLinksToAdd.Text) - Val(_LvLIst.SubItems(1).Text)
+        For Each _oListItem In xlvLinkIDs.Items
+            _oListItem.Selected = True
+            _oListItem.EnsureVisible()
+            _iMaxLinks = Val(xtxtMaxLinksToAdd.Text) - Val(_oListItem.SubItems(1).Text)
             For _iLink = 1 To _iMaxLinks
                 ' An empty list has no ID to send: stop as when it runs empty below.
                 If xlbxAdIDs.Items.Count = 0 Then m_bCancel = True
@@ -188,7 +188,7 @@ Public Class xfrmMain
                     _iRandom = Int(Rnd(1) * xlbxAdIDs.Items.Count)
                     xlbxAdIDs.SelectedIndex = _iRandom
                     m_bDocumentComplete = False
-                    xWB.Navigate(xtxtAddAdLinkURL.Text & "?wlink=" & _LvLIst.Text & "&lnkold=&lnknew=" & xlbxAdIDs.Items(_iRandom))
+                    xWB.Navigate(xtxtAddAdLinkURL.Text & "?wlink=" & _oListItem.Text & "&lnkold=&lnknew=" & xlbxAdIDs.Items(_iRandom))
                     Do
                         Application.DoEvents()
                     Loop Until m_bDocumentComplete
@@ -201,7 +201,7 @@ Public Class xfrmMain
                 If _sResponse = "1" Then
                     xtxtLinksAdded.Text = Val(xtxtLinksAdded.Text) + 1
                     ' Keeps the row's ad count in step with the slots just filled.
-                    _LvLIst.SubItems(1).Text += 1
+                    _oListItem.SubItems(1).Text += 1
                 End If
                 If xlbxAdIDs.Items.Count = 0 Then m_bCancel = True
             Next
@@ -217,8 +217,8 @@ Public Class xfrmMain
     ''' </summary>
     Sub GetLinkIDs()
         Dim _oTable As mshtml.HTMLTable
-        Dim _oCell2 As mshtml.HTMLTableCell
-        Dim _oInput2 As mshtml.HTMLInputElement
+        Dim _oCell As mshtml.HTMLTableCell
+        Dim _oInput As mshtml.HTMLInputElement
         Dim _oSubTable As mshtml.HTMLTable
         Dim _oRow As mshtml.HTMLTableRow
 
@@ -229,16 +229,16 @@ Public Class xfrmMain
 
         For Each _oRow In _oTable.rows
             If _oRow.rowIndex > 1 Then
-                _oCell2 = _oRow.cells(0)
-                _oInput2 = CType(_oCell2.children(0), mshtml.HTMLInputElement)
+                _oCell = _oRow.cells(0)
+                _oInput = CType(_oCell.children(0), mshtml.HTMLInputElement)
 
                 _oSubTable = _oRow.cells(2).children(0).children(0)
                 ' The last row of the nested table is not an ad, so 4 rows mean 3 ads. Only rows
                 ' below the maximum are listed, so full rows are never filled again.
                 If _oSubTable.rows.length - 1 < Val(xtxtMaxLinksToAdd.Text) Then
-                    xlvLinkIDs.Items.Add(_oInput2.value.Substring(6)).SubItems.Add(_oSubTable.rows.length - 1)
+                    xlvLinkIDs.Items.Add(_oInput.value.Substring(6)).SubItems.Add(_oSubTable.rows.length - 1)
                     xlvLinkIDs.Items(xlvLinkIDs.Items.Count - 1).SubItems.Add(_oRow.rowIndex - 1)
-                    xlvLinkIDs.Items(xlvLinkIDs.Items.Count - 1).SubItems.Add(CInt(xWB.Document.GetElementById("pr_" & _oInput2.value.Substring(6)).DomElement.innerText))
+                    xlvLinkIDs.Items(xlvLinkIDs.Items.Count - 1).SubItems.Add(CInt(xWB.Document.GetElementById("pr_" & _oInput.value.Substring(6)).DomElement.innerText))
                     xlvLinkIDs.Items(xlvLinkIDs.Items.Count - 1).SubItems.Add(_oRow.cells(1).children(0).href)
                 End If
             End If
@@ -266,23 +266,23 @@ Public Class xfrmMain
     Sub DeleteAdLinks()
         Dim _ascii As New ASCIIEncoding
         Dim _oElements As HtmlElementCollection
-        Dim _oSelects As mshtml.HTMLSelectElement
+        Dim _oSelect As mshtml.HTMLSelectElement
         Dim _oTable As mshtml.HTMLTable
         Dim _oTD As mshtml.HTMLTableCell
-        Dim _oInput2 As mshtml.HTMLInputElement
+        Dim _oInput As mshtml.HTMLInputElement
         Dim _oSubTable As mshtml.HTMLTable
         Dim _oRow As mshtml.HTMLTableRow
         Dim _sLink As String
         Dim _iAdNo As Integer
         Dim _iLinkNo As Integer
-        Dim _sLines() As String
+        Dim _sParts() As String
         Dim _iLanguage As Integer
         Dim _aDeleteLinks As List(Of String)
 
         _oElements = xWB.Document.GetElementsByTagName("select")
-        _oSelects = _oElements(0).DomElement
+        _oSelect = _oElements(0).DomElement
         ' The value of the first select on the page is sent as "comp".
-        _iLanguage = _oSelects.value
+        _iLanguage = _oSelect.value
         _oTable = xWB.Document.GetElementById("maintableID").DomElement
 
         _aDeleteLinks = New List(Of String)
@@ -291,21 +291,21 @@ Public Class xfrmMain
         For Each _oRow In _oTable.rows
             If _oRow.rowIndex > 1 Then
                 _oTD = _oRow.cells(0)
-                _oInput2 = _oTD.children(0)
+                _oInput = _oTD.children(0)
                 _oSubTable = _oRow.cells(2).children(0).children(0)
-                For Each _oRowCC As mshtml.HTMLTableRow In _oSubTable.rows
+                For Each _oSubRow As mshtml.HTMLTableRow In _oSubTable.rows
                     ' Skips the last nested row, as GetLinkIDs does.
-                    If _oRowCC.rowIndex < _oSubTable.rows.length - 1 Then
+                    If _oSubRow.rowIndex < _oSubTable.rows.length - 1 Then
                         ' The first comma piece of the onclick markup holds the ad number after
                         ' "deleteOneLink__(" (16 characters). The second holds the link number
                         ' before ");return false". Links that show "undeleteOneLink" instead are
                         ' skipped.
-                        _sLines = _oRowCC.cells(1).children(0).children(0).outerHTML.ToString.Split(",")
-                        If _sLines(0).IndexOf("undeleteOneLink") <> -1 Then
+                        _sParts = _oSubRow.cells(1).children(0).children(0).outerHTML.ToString.Split(",")
+                        If _sParts(0).IndexOf("undeleteOneLink") <> -1 Then
                             Continue For
                         End If
-                        _iAdNo = _sLines(0).Substring(_sLines(0).IndexOf("deleteOneLink__(") + 16)
-                        _iLinkNo = _sLines(1).Substring(0, _sLines(1).IndexOf(");return false"))
+                        _iAdNo = _sParts(0).Substring(_sParts(0).IndexOf("deleteOneLink__(") + 16)
+                        _iLinkNo = _sParts(1).Substring(0, _sParts(1).IndexOf(");return false"))
                         _aDeleteLinks.Add("lang=ru&start=0&arr2=pages&arr=" & _iAdNo & "&choice=" & _iLinkNo & "&comp=" & _iLanguage)
                         If m_bCancel Then
                             Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -419,31 +419,31 @@ Public Class xfrmMain
     End Sub
 
     Sub CheckGooglePR()
-        Dim _LvLIst As ListViewItem
+        Dim _oListItem As ListViewItem
         Dim _sResponse As String
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         xlvLinkIDs.Focus()
-        For Each _LvLIst In xlvLinkIDs.Items
+        For Each _oListItem In xlvLinkIDs.Items
             ' Only rows whose rank is 0 are rechecked. A "0" response leaves the row as it is; any
             ' other body is stored as the new rank and counted.
-            If CInt(_LvLIst.SubItems(3).Text) > 0 Then Continue For
-            _LvLIst.Selected = True
-            _LvLIst.EnsureVisible()
+            If CInt(_oListItem.SubItems(3).Text) > 0 Then Continue For
+            _oListItem.Selected = True
+            _oListItem.EnsureVisible()
             If m_bCancel Then
                 Me.Cursor = System.Windows.Forms.Cursors.Default
                 Exit Sub
             End If
             Threading.Thread.Sleep(Val(xtxtPause.Text))
             m_bDocumentComplete = False
-            xWB.Navigate(xtxtCheckGooglePrURL.Text & "?wlink=" & _LvLIst.Text)
+            xWB.Navigate(xtxtCheckGooglePrURL.Text & "?wlink=" & _oListItem.Text)
             Do
                 Application.DoEvents()
             Loop Until m_bDocumentComplete
             _sResponse = xWB.DocumentText
             If _sResponse <> "0" Then
                 xtxtNon0PrFound.Text = Val(xtxtNon0PrFound.Text) + 1
-                _LvLIst.SubItems(3).Text = _sResponse
+                _oListItem.SubItems(3).Text = _sResponse
             End If
         Next
         Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -496,9 +496,9 @@ Public Class xfrmMain
         m_bCancel = False
         xlbxAdIDs.Items.Clear()
         xgbImportExport.SendToBack()
-        For Each _iCount As String In _asLines
-            If IsNumeric(_iCount) Then
-                xlbxAdIDs.Items.Add(CInt(_iCount))
+        For Each _sLine As String In _asLines
+            If IsNumeric(_sLine) Then
+                xlbxAdIDs.Items.Add(CInt(_sLine))
                 _iCounter += 1
                 xlblCounter.Text = "Importing: " & _iCounter & "/" & _asLines.Count
                 Application.DoEvents()
@@ -543,14 +543,14 @@ Public Class xfrmMain
 
     Private Sub xbtExportNon0PrLinks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles xbtExportNon0PrLinks.Click
         Dim _Stringbuilder As New System.Text.StringBuilder
-        Dim _LvLIst As ListViewItem
+        Dim _oListItem As ListViewItem
 
         m_bCancel = False
         xtxtNon0PrLinks.Clear()
-        For Each _LvLIst In xlvLinkIDs.Items
+        For Each _oListItem In xlvLinkIDs.Items
             ' Collects the hidden URL column of each row whose rank is not 0.
-            If _LvLIst.SubItems(3).Text <> 0 Then
-                _Stringbuilder.AppendLine(_LvLIst.SubItems(4).Text)
+            If _oListItem.SubItems(3).Text <> 0 Then
+                _Stringbuilder.AppendLine(_oListItem.SubItems(4).Text)
             End If
             Application.DoEvents()
             If m_bCancel Then
