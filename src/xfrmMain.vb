@@ -230,7 +230,7 @@ Public Class xfrmMain
         For Each _oRow In _oTable.rows
             If _oRow.rowIndex > 1 Then
                 _oCell = _oRow.cells(0)
-                _oInput = CType(_oCell.children(0), mshtml.HTMLInputElement)
+                _oInput = _oCell.children(0)
 
                 _oSubTable = _oRow.cells(2).children(0).children(0)
                 ' The last row of the nested table is not an ad, so 4 rows mean 3 ads. Only rows
@@ -300,7 +300,7 @@ Public Class xfrmMain
                         ' "deleteOneLink__(" (16 characters). The second holds the link number
                         ' before ");return false". Links that show "undeleteOneLink" instead are
                         ' skipped.
-                        _sParts = _oSubRow.cells(1).children(0).children(0).outerHTML.ToString.Split(",")
+                        _sParts = _oSubRow.cells(1).children(0).children(0).outerHTML.Split(",")
                         If _sParts(0).IndexOf("undeleteOneLink") <> -1 Then
                             Continue For
                         End If
